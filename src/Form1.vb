@@ -172,9 +172,9 @@ Public Class Form1
     Private Sub SendMsg(TxtMsg As String, TgtPort As Integer)
         Dim msg As Byte() = Encoding.UTF8.GetBytes(TxtMsg)
         If udpClient Is Nothing Then udpClient = New UdpClient()
-        ' Sends are broadcast and asynchronous. The one UdpClient is created on first use and
-        ' reused for every port.
-        udpClient.BeginSend(msg, msg.Length, "255.255.255.255", TgtPort, AddressOf SendCallback, udpClient)
+        ' Sends go to the SendAddress setting (broadcast by default) and are asynchronous. The one
+        ' UdpClient is created on first use and reused for every port.
+        udpClient.BeginSend(msg, msg.Length, My.Settings.SendAddress, TgtPort, AddressOf SendCallback, udpClient)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
