@@ -10,165 +10,130 @@ Public Class Form1Tests
 
     <Fact>
     Sub StartSendsTheMinutesTurnTextsAndStartCode()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                f.TextBox1.Text = "a"
-                f.TextBox2.Text = "b"
-                f.TextBox3.Text = "c"
-                f.TextBox4.Text = "d"
-                listener.Collect()
-                f.Button1.PerformClick()
-                Dim got = listener.Collect()
-                Assert.Equal({"5"}, got(5))
-                Assert.Equal({"06", "200"}, got(4))
-                Assert.Equal({"a", "b", "c", "d"}, {got(0).Last(), got(1).Last(), got(2).Last(), got(3).Last()})
-                Assert.Equal("05:00", Time(f))
-                Assert.True(f.TimerS.Enabled)
-                Assert.False(f.ComboBox1.Enabled)
-            Finally
-                f.Close()
-            End Try
-        End Using
+        WithForm1(0, Sub(f, listener)
+            f.TextBox1.Text = "a"
+            f.TextBox2.Text = "b"
+            f.TextBox3.Text = "c"
+            f.TextBox4.Text = "d"
+            listener.Collect()
+            f.Button1.PerformClick()
+            Dim got = listener.Collect()
+            Assert.Equal({"5"}, got(5))
+            Assert.Equal({"06", "200"}, got(4))
+            Assert.Equal({"a", "b", "c", "d"}, {got(0).Last(), got(1).Last(), got(2).Last(), got(3).Last()})
+            Assert.Equal("05:00", Time(f))
+            Assert.True(f.TimerS.Enabled)
+            Assert.False(f.ComboBox1.Enabled)
+        End Sub)
     End Sub
 
     <Fact>
     Sub PauseResumesAndStopResets()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                f.Button1.PerformClick()
-                listener.Collect()
-                f.Button2.PerformClick()
-                Assert.Equal("再開", f.Button2.Text)
-                Assert.False(f.TimerS.Enabled)
-                Assert.Equal({"201"}, listener.Collect()(4))
-                f.Button2.PerformClick()
-                Assert.Equal("一時停止", f.Button2.Text)
-                Assert.True(f.TimerS.Enabled)
-                Assert.Equal({"202"}, listener.Collect()(4))
+        WithForm1(0, Sub(f, listener)
+            f.Button1.PerformClick()
+            listener.Collect()
+            f.Button2.PerformClick()
+            Assert.Equal("再開", f.Button2.Text)
+            Assert.False(f.TimerS.Enabled)
+            Assert.Equal({"201"}, listener.Collect()(4))
+            f.Button2.PerformClick()
+            Assert.Equal("一時停止", f.Button2.Text)
+            Assert.True(f.TimerS.Enabled)
+            Assert.Equal({"202"}, listener.Collect()(4))
 
-                ' Stop from the gold of the last 30 seconds.
-                For i As Integer = 1 To 270
-                    RaiseTick(f.TimerS)
-                Next
-                Assert.Equal(Color.Gold, f.BackColor)
-                f.Button3.PerformClick()
-                Assert.Equal("203", listener.Collect()(4).Last())
-                Assert.Equal("05:00", Time(f))
-                Assert.Equal(Color.WhiteSmoke, f.BackColor)
-                Assert.False(f.TimerS.Enabled)
-                Assert.True(f.Button1.Enabled)
-            Finally
-                f.Close()
-            End Try
-        End Using
+            ' Stop from the gold of the last 30 seconds.
+            For i As Integer = 1 To 270
+                RaiseTick(f.TimerS)
+            Next
+            Assert.Equal(Color.Gold, f.BackColor)
+            f.Button3.PerformClick()
+            Assert.Equal("203", listener.Collect()(4).Last())
+            Assert.Equal("05:00", Time(f))
+            Assert.Equal(Color.WhiteSmoke, f.BackColor)
+            Assert.False(f.TimerS.Enabled)
+            Assert.True(f.Button1.Enabled)
+        End Sub)
     End Sub
 
     <Fact>
     Sub CountdownGoesGoldThenRedThenRollsOverToTheNextTurn()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                f.NumericUpDown1.Value = 2
-                f.Button1.PerformClick()
-                listener.Collect()
+        WithForm1(0, Sub(f, listener)
+            f.NumericUpDown1.Value = 2
+            f.Button1.PerformClick()
+            listener.Collect()
+            RaiseTick(f.TimerS)
+            Assert.Equal("01:59", Time(f))
+            For i As Integer = 2 To 90
                 RaiseTick(f.TimerS)
-                Assert.Equal("01:59", Time(f))
-                For i As Integer = 2 To 90
-                    RaiseTick(f.TimerS)
-                Next
-                Assert.Equal("00:30", Time(f))
-                Assert.Equal(Color.Gold, f.BackColor)
-                Assert.Equal(Color.Red, f.Label2.ForeColor)
-                For i As Integer = 91 To 120
-                    RaiseTick(f.TimerS)
-                Next
-                Assert.Equal("00:00", Time(f))
-                Assert.Equal(Color.Red, f.BackColor)
-                Assert.Empty(listener.Collect()(4))
+            Next
+            Assert.Equal("00:30", Time(f))
+            Assert.Equal(Color.Gold, f.BackColor)
+            Assert.Equal(Color.Red, f.Label2.ForeColor)
+            For i As Integer = 91 To 120
+                RaiseTick(f.TimerS)
+            Next
+            Assert.Equal("00:00", Time(f))
+            Assert.Equal(Color.Red, f.BackColor)
+            Assert.Empty(listener.Collect()(4))
 
-                RaiseTick(f.TimerS)
-                Assert.Equal("01:59", Time(f))
-                Assert.Equal({"07", "101"}, listener.Collect()(4))
-                Assert.Equal({Color.LightBlue, Color.Orange, Color.Orange}, Colours(f).Take(3))
-            Finally
-                f.Close()
-            End Try
-        End Using
+            RaiseTick(f.TimerS)
+            Assert.Equal("01:59", Time(f))
+            Assert.Equal({"07", "101"}, listener.Collect()(4))
+            Assert.Equal({Color.LightBlue, Color.Orange, Color.Orange}, Colours(f).Take(3))
+        End Sub)
     End Sub
 
     <Fact>
     Sub NextSendsTheNextTurnWithoutRollover()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                listener.Collect()
-                f.Button4.PerformClick()
-                Assert.Equal({"07"}, listener.Collect()(4))
-                Assert.Equal({Color.LightBlue, Color.Orange, Color.Orange}, Colours(f).Take(3))
-            Finally
-                f.Close()
-            End Try
-        End Using
+        WithForm1(0, Sub(f, listener)
+            listener.Collect()
+            f.Button4.PerformClick()
+            Assert.Equal({"07"}, listener.Collect()(4))
+            Assert.Equal({Color.LightBlue, Color.Orange, Color.Orange}, Colours(f).Take(3))
+        End Sub)
     End Sub
 
     <Fact>
     Sub MinutesAreSentAndUsedByTheNextStart()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                listener.Collect()
-                f.NumericUpDown1.Value = 7
-                Assert.Equal({"7"}, listener.Collect()(5))
-                f.Button1.PerformClick()
-                Assert.Equal("07:00", Time(f))
-            Finally
-                f.Close()
-            End Try
-        End Using
+        WithForm1(0, Sub(f, listener)
+            listener.Collect()
+            f.NumericUpDown1.Value = 7
+            Assert.Equal({"7"}, listener.Collect()(5))
+            f.Button1.PerformClick()
+            Assert.Equal("07:00", Time(f))
+        End Sub)
     End Sub
 
     <Fact>
     Sub SoloAndFourPeopleChooseTheTurnCodeAndLayout()
-        Using listener As New Listener(0)
-            Dim f = OpenForm1()
-            Try
-                listener.Collect()
-                f.CheckBox3.Checked = True
-                Assert.True(f.TextBox4.Visible)
-                Assert.Equal(9, f.TextBox3.Left)
-                Assert.Equal({Color.Orange, Color.Orange, Color.LightBlue, Color.LightBlue}, Colours(f))
-                f.CheckBox2.Checked = True
-                f.Button4.PerformClick()
-                Assert.Equal({Color.LightBlue, Color.Orange, Color.LightBlue, Color.LightBlue}, Colours(f))
-                f.CheckBox3.Checked = False
-                Assert.False(f.TextBox4.Visible)
-                Assert.Equal(46, f.TextBox3.Left)
-                f.CheckBox2.Checked = False
-                Assert.Equal({"00", "02", "03", "10", "07"}, listener.Collect()(4))
-            Finally
-                f.Close()
-            End Try
-        End Using
+        WithForm1(0, Sub(f, listener)
+            listener.Collect()
+            f.CheckBox3.Checked = True
+            Assert.True(f.TextBox4.Visible)
+            Assert.Equal(9, f.TextBox3.Left)
+            Assert.Equal({Color.Orange, Color.Orange, Color.LightBlue, Color.LightBlue}, Colours(f))
+            f.CheckBox2.Checked = True
+            f.Button4.PerformClick()
+            Assert.Equal({Color.LightBlue, Color.Orange, Color.LightBlue, Color.LightBlue}, Colours(f))
+            f.CheckBox3.Checked = False
+            Assert.False(f.TextBox4.Visible)
+            Assert.Equal(46, f.TextBox3.Left)
+            f.CheckBox2.Checked = False
+            Assert.Equal({"00", "02", "03", "10", "07"}, listener.Collect()(4))
+        End Sub)
     End Sub
 
     <Fact>
     Sub ChannelCSendsOnItsPortsEvenWhenChosenAgain()
-        Using listener As New Listener(2)
-            Dim f = OpenForm1()
-            Try
-                f.ComboBox1.SelectedIndex = 2
-                f.ComboBox1.SelectedIndex = 3
-                f.ComboBox1.SelectedIndex = 2
-                f.TextBox1.Text = "c"
-                f.Button4.PerformClick()
-                Dim got = listener.Collect()
-                Assert.Equal({"07"}, got(4))
-                Assert.Equal({"c"}, got(0))
-            Finally
-                f.Close()
-            End Try
-        End Using
+        WithForm1(2, Sub(f, listener)
+            f.ComboBox1.SelectedIndex = 2
+            f.ComboBox1.SelectedIndex = 3
+            f.ComboBox1.SelectedIndex = 2
+            f.TextBox1.Text = "c"
+            f.Button4.PerformClick()
+            Dim got = listener.Collect()
+            Assert.Equal({"07"}, got(4))
+            Assert.Equal({"c"}, got(0))
+        End Sub)
     End Sub
 End Class

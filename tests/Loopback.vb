@@ -21,6 +21,20 @@ Friend Module Loopback
         Return f
     End Function
 
+    ''' <summary>
+    ''' Runs a test on Form1 with a listener on the loopback ports of a channel, then closes both.
+    ''' </summary>
+    Sub WithForm1(channel As Integer, test As Action(Of Global.UniShiftTimer5.Form1, Listener))
+        Using listener As New Listener(channel)
+            Dim f = OpenForm1()
+            Try
+                test(f, listener)
+            Finally
+                f.Close()
+            End Try
+        End Using
+    End Sub
+
     Sub Send(port As Integer, msg As String)
         Using c As New UdpClient()
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(msg)
