@@ -63,7 +63,6 @@ Public Class Form2
             uc.BeginReceive(AddressOf ReceiveCallback, uc)
         Catch e As ObjectDisposedException
             ' The channel changed or the form closed.
-        Catch e As SocketException
         End Try
     End Sub
 
