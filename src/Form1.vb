@@ -298,8 +298,6 @@ Public Class Form1
 
     End Sub
     Private Sub ResumeBtn()
-        Dim ct As String = Date.Now.ToString("HH:mm:ss")
-
         If TimerS.Enabled = True Then
             TimerS.Enabled = False
             Button2.Text = "再開"
